@@ -220,7 +220,7 @@ Public Class ConnectionList
                 If removeText IsNot Nothing Then
                     removeText.ParentNode.RemoveChild(removeText)
                 Else
-                    MessageBox.Show("Error", "Can't find " & ClientList.Text, _
+                    MessageBox.Show("Can't find " & ClientList.Text, "Error", _
                     MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
                 ' The file is rewritten even when no node was removed.
@@ -450,10 +450,13 @@ Public Class ConnectionList
             insertnewserver = xmlDoc.CreateDocumentFragment
             insertnewserver.InnerXml = inserttextvar
 
-            ' The connection must already be in clients.xml; otherwise this lookup returns
-            ' Nothing.
+            ' The connection must already be in clients.xml; otherwise the link is not saved.
             searchstring = "/clients/client[name=" & XPathLiteral(NameField.Text) & "]"
             Dim newserverx As XmlNode = xmlDoc.SelectSingleNode(searchstring)
+            If newserverx Is Nothing Then
+                MessageBox.Show("Please save connection " & NameField.Text & " before adding a link.", "Error")
+                Exit Sub
+            End If
             newserverx.AppendChild(insertnewserver)
             xmlDoc.Save("clients.xml")
 
@@ -550,7 +553,7 @@ Public Class ConnectionList
                 If removeText IsNot Nothing Then
                     removeText.ParentNode.RemoveChild(removeText)
                 Else
-                    MessageBox.Show("Error", "Can't find " & ServerName, _
+                    MessageBox.Show("Can't find " & ServerName, "Error", _
                     MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
 
@@ -639,8 +642,8 @@ Public Class ConnectionList
     End Sub
 
     ''' <summary>
-    ''' Each visible Save button asks once. When both are visible, only the answer to the second
-    ''' question sets e.Cancel.
+    ''' Each visible Save button asks once. A No keeps the editor open, and after a No to the
+    ''' connection's question the link's is not asked.
     ''' </summary>
     Private Sub ConnectionList_FormClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         If ConnectionSave.Visible = True Then
@@ -649,7 +652,7 @@ Public Class ConnectionList
             Else : e.Cancel = True
             End If
         End If
-        If ServerSave.Visible = True Then
+        If ServerSave.Visible = True And e.Cancel = False Then
             If MsgBox("Are you sure you want to exit without saving the RDP/VNC/Web Link?", 4, "Warning") = vbYes Then
                 e.Cancel = False
             Else : e.Cancel = True

@@ -121,6 +121,14 @@ Public Class JobTests
         Assert.Equal("http://intranet", server("serverfile").InnerText)
         Assert.Equal({"Pi", "Intranet"}, form.ServerName.Items.Cast(Of String)())
         Assert.Equal({"Pi", "Intranet"}, Forms.Main.ServerList.Items.Cast(Of String)())
+        form.ConnectionAdd.PerformClick()
+        Type(form.NameField, "Cafe")
+        form.ServerNameAdd.PerformClick()
+        Type(form.DescriptionField, "Menu")
+        Type(form.TypeField, "Web")
+        Type(form.FileNameField, "http://menu")
+        Assert.Equal("Please save connection Cafe before adding a link.", Answer(Sub() form.ServerSave.PerformClick(), DialogResult.OK))
+        Assert.Equal(4, Clients().SelectNodes("//server").Count)
     End Sub
 
     <Fact>
