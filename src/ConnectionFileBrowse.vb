@@ -1,8 +1,8 @@
 Imports System.IO
 Public Class ConnectionFileBrowse
     Private Sub ConnectionFileBrowse_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' Relative path, so it resolves against the process's current directory. GetFiles throws
-        ' if that folder does not exist.
+        ' Relative path, so it resolves against the process's current directory. A missing folder
+        ' lists no files.
         Dim dir As New DirectoryInfo("connections")
         Dim filespec As String
         filespec = ""
@@ -33,7 +33,7 @@ Public Class ConnectionFileBrowse
         Dim filesArray() As FileInfo
         Dim file As FileInfo
         Dim iCounter As Integer
-        filesArray = dir.GetFiles(filespec)
+        filesArray = If(dir.Exists, dir.GetFiles(filespec), New FileInfo() {})
         For iCounter = 0 To filesArray.Length - 1
             file = filesArray(iCounter)
             ' Only the bare name is listed, so the value passed back is relative to the
@@ -64,6 +64,7 @@ Public Class ConnectionFileBrowse
     End Sub
 
     Private Sub FileList_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FileList.DoubleClick
+        If FileList.Text.Length = 0 Then Exit Sub
         If ConnectionList.FileBrowseType = "serverconnection" Then
             ConnectionList.FileNameField.Text = FileList.Text
             ConnectionList.ServerTouched()
