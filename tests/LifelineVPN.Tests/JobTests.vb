@@ -175,22 +175,13 @@ Public Class JobTests
 
     <Fact>
     Public Sub ChooseConnectionFileUsesTheChosenNameOrChangesNothing()
+        File.WriteAllText("connections/desk.rdp", "")
         WriteClients(Office)
         Dim form = Editor("Office")
-        Dim browse = Forms.ConnectionFileBrowse
-        Directory.Delete("connections")
-        Dim listed = -1
-        Answer(Sub() form.ButtonFileBrowse.PerformClick(),
-               Sub(dialog)
-                   listed = browse.FileList.Items.Count
-                   browse.Button1.PerformClick()
-               End Sub)
-        Assert.Equal(0, listed)
-        Directory.CreateDirectory("connections")
-        File.WriteAllText("connections/desk.rdp", "")
         form.ServerNameAdd.PerformClick()
         Type(form.DescriptionField, "Desk2")
         Type(form.TypeField, "RDP")
+        Dim browse = Forms.ConnectionFileBrowse
         Answer(Sub() form.FileBrowse.PerformClick(),
                Sub(dialog)
                    Assert.Equal("Please choose a connection file.", Answer(Sub() browse.FileBrowse.PerformClick(), DialogResult.OK))

@@ -153,5 +153,7 @@ Public Class RuleTests
         Type(form.TypeField, "VNC")
         Assert.Equal({"b.vnc"}, listed(form.FileBrowse))
         Assert.Equal({"a.rdp", "b.vnc", "c.sh"}, listed(form.ButtonFileBrowse))
+        Directory.Delete("connections", True)
+        Assert.Empty(listed(form.ButtonFileBrowse))
     End Sub
 End Class
