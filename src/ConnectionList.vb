@@ -245,7 +245,6 @@ Public Class ConnectionList
     Private Sub ServerName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ServerName.SelectedIndexChanged
         Dim ClientStartFlag As Boolean = False
         Dim ServerStartFlag As Boolean = False
-        Dim ServerName1 As String
         Dim ServerName2 As String = ""
         Dim ServerType As String = ""
         RDPArgsField.Text = ""
@@ -429,7 +428,6 @@ Public Class ConnectionList
         Else
             Dim inserttextvar As String
             Dim insertnewserver As XmlDocumentFragment
-            Dim insertserverdetailsvar As String = ""
 
             ' A new RDP link always gets an rdpargs element, even an empty one.
             If TypeField.Text = "RDP" Then
@@ -495,9 +493,6 @@ Public Class ConnectionList
         DescriptionField.BackColor = Color.DimGray
         Dim ServerEntry As String
         Dim ClientStartFlag As Boolean = False
-        Dim ServerStartFlag As Boolean = False
-        Dim ServerName2 As String = ""
-        Dim ServerType As String = ""
         Dim Clientname As String = ""
 
         Using xmlr As XmlReader = XmlReader.Create("clients.xml")
