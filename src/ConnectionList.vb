@@ -210,8 +210,7 @@ Public Class ConnectionList
         Dim searchtext As String
         Dim Clientname As String = ClientList.Text
         If Clientname <> "" Then
-            ' Style 4 is Yes/No, and only Yes goes on.
-            If MsgBox("Are you sure you want to delete connection: " & ClientList.Text & "?", 4, "Warning") = vbYes Then
+            If MsgBox("Are you sure you want to delete connection: " & ClientList.Text & "?", MsgBoxStyle.YesNo, "Warning") = vbYes Then
                 xmlDoc.Load("clients.xml")
                 ' Deletes by the name selected in ClientList, not NameField. Only the first
                 ' matching client is removed.
@@ -539,7 +538,7 @@ Public Class ConnectionList
         ' This local shadows the control's name, hence Me.ServerName below.
         Dim ServerName As String = Me.ServerName.Text
         If ServerName <> "" Then
-            If MsgBox("Are you sure you want to delete link: " & ServerName & "?", 4, "Warning") = vbYes Then
+            If MsgBox("Are you sure you want to delete link: " & ServerName & "?", MsgBoxStyle.YesNo, "Warning") = vbYes Then
                 xmlDoc.Load("clients.xml")
 
                 ' Uses the connection shown in NameField and the link selected in the list.
@@ -642,13 +641,13 @@ Public Class ConnectionList
     ''' </summary>
     Private Sub ConnectionList_FormClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         If ConnectionSave.Visible = True Then
-            If MsgBox("Are you sure you want to exit without saving the connection?", 4, "Warning") = vbYes Then
+            If MsgBox("Are you sure you want to exit without saving the connection?", MsgBoxStyle.YesNo, "Warning") = vbYes Then
                 e.Cancel = False
             Else : e.Cancel = True
             End If
         End If
         If ServerSave.Visible = True And e.Cancel = False Then
-            If MsgBox("Are you sure you want to exit without saving the RDP/VNC/Web Link?", 4, "Warning") = vbYes Then
+            If MsgBox("Are you sure you want to exit without saving the RDP/VNC/Web Link?", MsgBoxStyle.YesNo, "Warning") = vbYes Then
                 e.Cancel = False
             Else : e.Cancel = True
             End If
