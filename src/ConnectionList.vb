@@ -472,10 +472,9 @@ Public Class ConnectionList
     ''' <summary>
     ''' Fills the connection fields and the link list for the client named ConnectionNameStr, using
     ''' the same name-to-next-name scan as ServerName_SelectedIndexChanged. If several clients share
-    ''' the name, their links are combined and later values overwrite earlier ones. Always returns
-    ''' "".
+    ''' the name, their links are combined and later values overwrite earlier ones.
     ''' </summary>
-    Private Function GetServerList(ByVal ConnectionNameStr As String)
+    Private Sub GetServerList(ByVal ConnectionNameStr As String)
         ServerName.Items.Clear()
         ServerName.Text = ""
         ServerName.ClearSelected()
@@ -530,8 +529,7 @@ Public Class ConnectionList
                 End If
             Loop
         End Using
-        Return ""
-    End Function
+    End Sub
     Private Sub ServerNameRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ServerNameRemove.Click
         Dim xmlDoc As New XmlDocument
         Dim searchtext As String
