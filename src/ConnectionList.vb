@@ -22,7 +22,6 @@ Public Class ConnectionList
     ''' relative to the current directory. Port defaults to 443.
     ''' </summary>
     Private Sub GetClientList()
-        Dim Clientname As String = ""
         ClientList.Items.Clear()
         ServerName.Items.Clear()
         PortField.Text = "443"
@@ -50,8 +49,7 @@ Public Class ConnectionList
                 If xmlr.Name = "name" Then
                     ' Any element called name, at any depth, becomes a list entry, so link
                     ' elements must not use that name.
-                    Clientname = xmlr.ReadString
-                    ClientList.Items.Add(Clientname)
+                    ClientList.Items.Add(xmlr.ReadString)
                 End If
             Loop
         End Using
@@ -159,7 +157,6 @@ Public Class ConnectionList
         Else
             Dim inserttextvar As String
             Dim insertnewconnection As XmlDocumentFragment
-            Dim insertpasswordvar As String = ""
 
             ' Built as markup with each user value escaped. The newlines only lay out the file.
             inserttextvar = Environment.NewLine & "<client>" & Environment.NewLine _
@@ -170,31 +167,25 @@ Public Class ConnectionList
 
             If PasswordField.Text = "" Or PasswordField.Text Is Nothing Then
             Else
-                insertpasswordvar = "<password>" & Main.Encrypt(PasswordField.Text) & "</password>" & Environment.NewLine
-                inserttextvar += insertpasswordvar
+                inserttextvar += "<password>" & Main.Encrypt(PasswordField.Text) & "</password>" & Environment.NewLine
             End If
 
             If TextBoxPostConnectionFileName.Text = "" Or TextBoxPostConnectionFileName.Text Is Nothing Then
             Else
-                Dim insertpostconnectionvar As String = ""
-                insertpostconnectionvar = "<serverpostconnectionfilename>" & SecurityElement.Escape(TextBoxPostConnectionFileName.Text) & "</serverpostconnectionfilename>" & Environment.NewLine
-                inserttextvar += insertpostconnectionvar
+                inserttextvar += "<serverpostconnectionfilename>" & SecurityElement.Escape(TextBoxPostConnectionFileName.Text) & "</serverpostconnectionfilename>" & Environment.NewLine
             End If
 
             If PostConnectionArguments.Text = "" Or PostConnectionArguments.Text Is Nothing Then
             Else
-                Dim insertpostconnectionvar As String = ""
-                insertpostconnectionvar = "<serverpostconnectionarguments>" & SecurityElement.Escape(PostConnectionArguments.Text) & "</serverpostconnectionarguments>" & Environment.NewLine
-                inserttextvar += insertpostconnectionvar
+                inserttextvar += "<serverpostconnectionarguments>" & SecurityElement.Escape(PostConnectionArguments.Text) & "</serverpostconnectionarguments>" & Environment.NewLine
             End If
 
 
             inserttextvar += "</client>" & Environment.NewLine
             insertnewconnection = xmlDoc.CreateDocumentFragment
             insertnewconnection.InnerXml = inserttextvar
-            Dim newconnectionvar As XmlNode = xmlDoc.DocumentElement
             ' The new client is appended to the root element, so it is listed last.
-            newconnectionvar.AppendChild(insertnewconnection)
+            xmlDoc.DocumentElement.AppendChild(insertnewconnection)
             xmlDoc.Save("clients.xml")
 
             GetClientList()
@@ -208,8 +199,7 @@ Public Class ConnectionList
     Private Sub ConnectionRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConnectionRemove.Click
         Dim xmlDoc As New XmlDocument
         Dim searchtext As String
-        Dim Clientname As String = ClientList.Text
-        If Clientname <> "" Then
+        If ClientList.Text <> "" Then
             If MsgBox("Are you sure you want to delete connection: " & ClientList.Text & "?", MsgBoxStyle.YesNo, "Warning") = vbYes Then
                 xmlDoc.Load("clients.xml")
                 ' Deletes by the name selected in ClientList, not NameField. Only the first
@@ -489,7 +479,6 @@ Public Class ConnectionList
         ServerNameRemove.Text = "Remove"
         DescriptionField.ReadOnly = False
         DescriptionField.BackColor = Color.DimGray
-        Dim ServerEntry As String
         Dim ClientStartFlag As Boolean = False
         Dim Clientname As String = ""
 
@@ -504,8 +493,7 @@ Public Class ConnectionList
                     ' TextChanged handlers act only while their field has focus.
                     NameField.Text = Clientname
                     If xmlr.Name = "servername" Then
-                        ServerEntry = xmlr.ReadString
-                        ServerName.Items.Add(ServerEntry)
+                        ServerName.Items.Add(xmlr.ReadString)
                     End If
                     If xmlr.Name = "ipaddress" Then
                         IPField.Text = xmlr.ReadString
