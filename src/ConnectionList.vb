@@ -205,9 +205,9 @@ Public Class ConnectionList
                 ' Deletes by the name selected in ClientList, not NameField. Only the first
                 ' matching client is removed.
                 searchtext = "/clients/client[name=" & XPathLiteral(ClientList.Text) & "]"
-                Dim removeText As XmlNode = xmlDoc.SelectSingleNode(searchtext)
-                If removeText IsNot Nothing Then
-                    removeText.ParentNode.RemoveChild(removeText)
+                Dim removeNode As XmlNode = xmlDoc.SelectSingleNode(searchtext)
+                If removeNode IsNot Nothing Then
+                    removeNode.ParentNode.RemoveChild(removeNode)
                 Else
                     MessageBox.Show("Can't find " & ClientList.Text, "Error", _
                     MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -234,7 +234,7 @@ Public Class ConnectionList
     Private Sub ServerName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ServerName.SelectedIndexChanged
         Dim ClientStartFlag As Boolean = False
         Dim ServerStartFlag As Boolean = False
-        Dim ServerName2 As String = ""
+        Dim StoredServerName As String = ""
         Dim ServerType As String = ""
         RDPArgsField.Text = ""
         ServerSave.Visible = False
@@ -256,11 +256,11 @@ Public Class ConnectionList
                 End If
                 If ClientStartFlag = True Then
                     If xmlr.Name = "servername" Then
-                        ServerName2 = xmlr.ReadString
-                        ServerStartFlag = (ServerName2 = ServerName.Text)
+                        StoredServerName = xmlr.ReadString
+                        ServerStartFlag = (StoredServerName = ServerName.Text)
                     End If
                     If ServerStartFlag = True Then
-                        DescriptionField.Text = ServerName2
+                        DescriptionField.Text = StoredServerName
                         ' servertype is expected before serverfile inside a server element.
                         ' Setting TypeField.Text here raises TypeField_SelectedIndexChanged, which
                         ' blanks FileNameField, so a serverfile read before it would be lost.
@@ -439,12 +439,12 @@ Public Class ConnectionList
 
             ' The connection must already be in clients.xml; otherwise the link is not saved.
             searchstring = "/clients/client[name=" & XPathLiteral(NameField.Text) & "]"
-            Dim newserverx As XmlNode = xmlDoc.SelectSingleNode(searchstring)
-            If newserverx Is Nothing Then
+            Dim clientnode As XmlNode = xmlDoc.SelectSingleNode(searchstring)
+            If clientnode Is Nothing Then
                 MessageBox.Show("Please save connection " & NameField.Text & " before adding a link.", "Error")
                 Exit Sub
             End If
-            newserverx.AppendChild(insertnewserver)
+            clientnode.AppendChild(insertnewserver)
             xmlDoc.Save("clients.xml")
 
             ' Copied first because GetServerList clears DescriptionField.
@@ -529,9 +529,9 @@ Public Class ConnectionList
 
                 ' Uses the connection shown in NameField and the link selected in the list.
                 searchtext = "/clients/client[name=" & XPathLiteral(NameField.Text) & "]/server[servername=" & XPathLiteral(ServerName) & "]"
-                Dim removeText As XmlNode = xmlDoc.SelectSingleNode(searchtext)
-                If removeText IsNot Nothing Then
-                    removeText.ParentNode.RemoveChild(removeText)
+                Dim removeNode As XmlNode = xmlDoc.SelectSingleNode(searchtext)
+                If removeNode IsNot Nothing Then
+                    removeNode.ParentNode.RemoveChild(removeNode)
                 Else
                     MessageBox.Show("Can't find " & ServerName, "Error", _
                     MessageBoxButtons.OK, MessageBoxIcon.Information)
