@@ -521,26 +521,25 @@ Public Class ConnectionList
     Private Sub ServerNameRemove_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ServerNameRemove.Click
         Dim xmlDoc As New XmlDocument
         Dim searchtext As String
-        ' This local shadows the control's name, hence Me.ServerName below.
-        Dim ServerName As String = Me.ServerName.Text
-        If ServerName <> "" Then
-            If MsgBox("Are you sure you want to delete link: " & ServerName & "?", MsgBoxStyle.YesNo, "Warning") = vbYes Then
+        Dim SelectedServerName As String = ServerName.Text
+        If SelectedServerName <> "" Then
+            If MsgBox("Are you sure you want to delete link: " & SelectedServerName & "?", MsgBoxStyle.YesNo, "Warning") = vbYes Then
                 xmlDoc.Load("clients.xml")
 
                 ' Uses the connection shown in NameField and the link selected in the list.
-                searchtext = "/clients/client[name=" & XPathLiteral(NameField.Text) & "]/server[servername=" & XPathLiteral(ServerName) & "]"
+                searchtext = "/clients/client[name=" & XPathLiteral(NameField.Text) & "]/server[servername=" & XPathLiteral(SelectedServerName) & "]"
                 Dim removeNode As XmlNode = xmlDoc.SelectSingleNode(searchtext)
                 If removeNode IsNot Nothing Then
                     removeNode.ParentNode.RemoveChild(removeNode)
                 Else
-                    MessageBox.Show("Can't find " & ServerName, "Error", _
+                    MessageBox.Show("Can't find " & SelectedServerName, "Error", _
                     MessageBoxButtons.OK, MessageBoxIcon.Information)
                 End If
 
                 xmlDoc.Save("clients.xml")
                 GetServerList(NameField.Text)
                 Main.GetServerList()
-                Me.ServerName.ClearSelected()
+                ServerName.ClearSelected()
             End If
         Else
             MessageBox.Show("Please select a link to remove.")
